@@ -314,6 +314,21 @@ Public Class EditChar
 
     End Sub
 
+    ''' <summary>
+    ''' A left press on the form or on its tool panel starts a drag: Me_MouseMove follows the
+    ''' sender's moves until Me_MouseUp removes the handlers again.
+    ''' </summary>
+    Private Sub Me_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
+    Handles MyBase.MouseDown, pControls.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            mouseOffset = New Point(-e.X, -e.Y)
+            bMoving = True
+            Me.Cursor = Cursors.SizeAll
+            AddHandler CType(sender, Control).MouseMove, AddressOf Me.Me_MouseMove
+            AddHandler CType(sender, Control).MouseUp, AddressOf Me.Me_MouseUp
+            AddHandler CType(sender, Control).MouseLeave, AddressOf Me.Me_MouseUp
+        End If
+    End Sub
     Private Sub Me_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         'used in form for moving control
         If e.Button = Windows.Forms.MouseButtons.Left And bMoving = True Then

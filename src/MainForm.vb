@@ -747,6 +747,17 @@ Public Class MainForm
         My.Settings.Save()
     End Sub
 
+    ''' <summary>
+    ''' A left press starts the drag that Me_MouseMove carries and Me_MouseUp ends.
+    ''' </summary>
+    Private Sub Me_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button = System.Windows.Forms.MouseButtons.Left Then
+            mouseOffset = New Point(-e.X, -e.Y)
+            bMoving = True
+            Me.Cursor = Cursors.SizeAll
+        End If
+    End Sub
+
     Private Sub Me_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If e.Button = System.Windows.Forms.MouseButtons.Left And bMoving Then
             ' MousePosition is in screen coordinates. Adding mouseOffset gives the new form
