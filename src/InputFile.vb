@@ -417,11 +417,9 @@ Public Class InputFile
 			_button.Height = Me.Height
 			_button.Cursor = System.Windows.Forms.Cursors.Hand
 			' The button's width is the measured text width plus 15 pixels of padding. For
-			' example, a text 9 px wide gives a button 24 px wide. The Graphics object is disposed
-			' as soon as the measurement is taken.
-			Dim G As Graphics = Me.CreateGraphics
-			_button.Width = CInt(G.MeasureString(_buttonText, _button.Font).Width) + CInt(15)
-			G.Dispose()
+			' example, a text 9 px wide gives a button 24 px wide. TextRenderer measures without a
+			' handle, which CreateGraphics would create here before the parent has one.
+			_button.Width = TextRenderer.MeasureText(_buttonText, _button.Font).Width + CInt(15)
 			_button.Visible = True
 		End If
 
