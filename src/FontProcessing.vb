@@ -101,7 +101,7 @@ Public Module FontProcessing
     ''' </summary>
     Public Sub ProcessPreview(ByVal panel As Panel, ByVal fontFile As String, ByVal foreHex As String, ByVal backHex As String)
         If FontPicture IsNot Nothing Then
-            FontPicture.Image.Dispose()
+            If FontPicture.Image IsNot Nothing Then FontPicture.Image.Dispose()
             FontPicture.Dispose()
             FontPicture = Nothing
         End If

@@ -715,7 +715,7 @@ Partial Class MainForm
         Me.btnCreate.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnCreate.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.25!, System.Drawing.FontStyle.Bold)
         Me.btnCreate.ForeColor = System.Drawing.Color.White
-        Me.btnCreate.Location = New System.Drawing.Point(843, 121)
+        Me.btnCreate.Location = New System.Drawing.Point(775, 121)
         Me.btnCreate.Name = "btnCreate"
         Me.btnCreate.Size = New System.Drawing.Size(65, 26)
         Me.btnCreate.TabIndex = 83
