@@ -52,8 +52,11 @@ Public Module FontProcessing
     ''' <summary>Width, height and count given in FontProperties for a file without a header.</summary>
     Private HeaderlessAnswers As New Dictionary(Of String, Integer())
 
-    ' The preview image: one 8 bit pixel a screen pixel, 0 the gaps, 1 off and 2 on.
-    Private FontPicture As PictureBox = Nothing
+    ' The preview: one image, one 8 bit pixel a screen pixel (0 the gaps, 1 off and 2 on), which
+    ' FontView paints where it is scrolled to. A control as tall as the image would pass the 32767
+    ' pixels that an X11 window can have.
+    Private FontView As Panel = Nothing
+    Private FontBitmap As Bitmap = Nothing
     Private FontPixels As Byte()
     Private FontStride As Integer
     Private GlyphsPerRow As Integer
@@ -100,10 +103,10 @@ Public Module FontProcessing
     ''' opens it in EditChar.
     ''' </summary>
     Public Sub ProcessPreview(ByVal panel As Panel, ByVal fontFile As String, ByVal foreHex As String, ByVal backHex As String)
-        If FontPicture IsNot Nothing Then
-            If FontPicture.Image IsNot Nothing Then FontPicture.Image.Dispose()
-            FontPicture.Dispose()
-            FontPicture = Nothing
+        If FontView IsNot Nothing Then
+            FontView.Dispose()
+            FontBitmap.Dispose()
+            FontView = Nothing
         End If
         panel.Controls.Clear()
         EditFontNumChars = 0
@@ -263,35 +266,41 @@ Public Module FontProcessing
     End Function
 
     ''' <summary>
-    ''' Draws all glyphs into one image, as many a row as the panel's width holds, and puts it on
-    ''' the panel, which scrolls for the rest.
+    ''' Draws all glyphs into one image, as many a row as the panel's width holds, and shows it in a
+    ''' view that fills the panel and scrolls for the rest.
     ''' </summary>
     Private Sub DrawFont(ByVal panel As Panel, ByVal fore As Color, ByVal back As Color)
         Dim cellW As Integer = EditFontWidth * Zoom + Gap
         Dim cellH As Integer = EditFontHeight * Zoom + Gap
         GlyphsPerRow = Math.Max(1, (panel.ClientSize.Width - SystemInformation.VerticalScrollBarWidth - Gap) \ cellW)
         Dim rows As Integer = (EditFontNumChars + GlyphsPerRow - 1) \ GlyphsPerRow
-        Dim bmp As New Bitmap(GlyphsPerRow * cellW + Gap, rows * cellH + Gap, PixelFormat.Format8bppIndexed)
-        Dim pal As ColorPalette = bmp.Palette
+        FontBitmap = New Bitmap(GlyphsPerRow * cellW + Gap, rows * cellH + Gap, PixelFormat.Format8bppIndexed)
+        Dim pal As ColorPalette = FontBitmap.Palette
         pal.Entries(0) = panel.BackColor
         pal.Entries(1) = back
         pal.Entries(2) = fore
-        bmp.Palette = pal
-        FontStride = ((bmp.Width + 3) \ 4) * 4
-        FontPixels = New Byte(FontStride * bmp.Height - 1) {}
+        FontBitmap.Palette = pal
+        FontStride = ((FontBitmap.Width + 3) \ 4) * 4
+        FontPixels = New Byte(FontStride * FontBitmap.Height - 1) {}
         For i As Integer = 0 To EditFontNumChars - 1
             DrawGlyph(i)
         Next
 
-        FontPicture = New PictureBox
-        FontPicture.SizeMode = PictureBoxSizeMode.AutoSize
-        FontPicture.Image = bmp
+        FontView = New Panel
+        FontView.Dock = DockStyle.Fill
+        FontView.AutoScroll = True
+        FontView.AutoScrollMinSize = FontBitmap.Size
         CopyPixels()
-        panel.AutoScrollPosition = New Point(0, 0)
-        FontPicture.Location = New Point(0, 0)
-        AddHandler FontPicture.MouseClick, AddressOf Glyph_Click
-        If ToolMode = eToolMode.Edit Then FontPicture.Cursor = Cursors.Hand
-        panel.Controls.Add(FontPicture)
+        AddHandler FontView.Paint, AddressOf FontView_Paint
+        AddHandler FontView.MouseClick, AddressOf Glyph_Click
+        If ToolMode = eToolMode.Edit Then FontView.Cursor = Cursors.Hand
+        panel.Controls.Add(FontView)
+    End Sub
+
+    Private Sub FontView_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+        Dim src As Rectangle = e.ClipRectangle
+        src.Offset(-FontView.AutoScrollPosition.X, -FontView.AutoScrollPosition.Y)
+        e.Graphics.DrawImage(FontBitmap, e.ClipRectangle, src, GraphicsUnit.Pixel)
     End Sub
 
     Private Sub DrawGlyph(ByVal index As Integer)
@@ -306,13 +315,12 @@ Public Module FontProcessing
     End Sub
 
     Private Sub CopyPixels()
-        Dim bmp As Bitmap = CType(FontPicture.Image, Bitmap)
-        Dim data As BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), ImageLockMode.WriteOnly, PixelFormat.Format8bppIndexed)
-        For y As Integer = 0 To bmp.Height - 1
-            Marshal.Copy(FontPixels, y * FontStride, data.Scan0 + y * data.Stride, bmp.Width)
+        Dim data As BitmapData = FontBitmap.LockBits(New Rectangle(Point.Empty, FontBitmap.Size), ImageLockMode.WriteOnly, PixelFormat.Format8bppIndexed)
+        For y As Integer = 0 To FontBitmap.Height - 1
+            Marshal.Copy(FontPixels, y * FontStride, data.Scan0 + y * data.Stride, FontBitmap.Width)
         Next
-        bmp.UnlockBits(data)
-        FontPicture.Invalidate()
+        FontBitmap.UnlockBits(data)
+        FontView.Invalidate()
     End Sub
 
     ''' <summary>
@@ -321,9 +329,11 @@ Public Module FontProcessing
     ''' </summary>
     Private Sub Glyph_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
         If ToolMode <> eToolMode.Edit Then Exit Sub
-        Dim col As Integer = (e.X - Gap) \ (EditFontWidth * Zoom + Gap)
-        Dim index As Integer = ((e.Y - Gap) \ (EditFontHeight * Zoom + Gap)) * GlyphsPerRow + col
-        If e.X < Gap Or e.Y < Gap Or col >= GlyphsPerRow Or index >= EditFontNumChars Then Exit Sub
+        Dim x As Integer = e.X - FontView.AutoScrollPosition.X - Gap
+        Dim y As Integer = e.Y - FontView.AutoScrollPosition.Y - Gap
+        Dim col As Integer = x \ (EditFontWidth * Zoom + Gap)
+        Dim index As Integer = (y \ (EditFontHeight * Zoom + Gap)) * GlyphsPerRow + col
+        If x < 0 Or y < 0 Or col >= GlyphsPerRow Or index >= EditFontNumChars Then Exit Sub
 
         EditFontChar = index
         Using f As New EditChar

@@ -123,7 +123,9 @@ Public Class FntCharEditorTests
         FontProcessing.EditFontWidth = 2
         FontProcessing.EditFontHeight = 2
         FontProcessing.EditFontNumChars = 1
+        FontProcessing.EditFontData.Clear()
         FontProcessing.EditFontData.Add(New Byte() {1, 0, 0, 0})
+        FontProcessing.EditlstChars.Clear()
         FontProcessing.EditlstChars.Add(New Byte(1, 1) {})
         FontProcessing.EditFontChar = 0
         Try

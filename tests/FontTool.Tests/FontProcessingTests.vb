@@ -76,9 +76,11 @@ Public Class FontProcessingTests
         Assert.Equal(1, FontProcessing.EditFontData(1)(31))
         Assert.Equal(&H80, FontProcessing.EditlstChars(0)(0, 0))
         ' The first glyph starts two pixels in, each font pixel drawn 2 x 2.
-        Dim shown As Bitmap = CType(CType(p.Controls(0), PictureBox).Image, Bitmap)
-        Assert.Equal(Color.FromArgb(255, 0, 0).ToArgb, shown.GetPixel(3, 3).ToArgb)
-        Assert.Equal(Color.FromArgb(0, 0, 255).ToArgb, shown.GetPixel(5, 3).ToArgb)
+        Using shown As New Bitmap(20, 20)
+            p.Controls(0).DrawToBitmap(shown, New Rectangle(0, 0, 20, 20))
+            Assert.Equal(Color.FromArgb(255, 0, 0).ToArgb, shown.GetPixel(3, 3).ToArgb)
+            Assert.Equal(Color.FromArgb(0, 0, 255).ToArgb, shown.GetPixel(5, 3).ToArgb)
+        End Using
     End Sub
 
     <Fact>
@@ -136,7 +138,7 @@ Public Class FontProcessingTests
 
             ' A click on the second glyph opens EditChar for it; Save Char keeps the pasted glyph.
             FontProcessing.CopyCharData = Enumerable.Repeat(CByte(1), 8).Concat(New Byte(23) {}).ToArray()
-            Dim pic As PictureBox = CType(m.pPreview.Controls(0), PictureBox)
+            Dim view As Control = m.pPreview.Controls(0)
             Dim click As New MouseEventArgs(MouseButtons.Left, 1, 2 + 8 * 2 + 2 + 1, 3, 0)
             Dim onClick = GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Assert.Equal(1, Answering(Of EditChar)(
@@ -144,7 +146,7 @@ Public Class FontProcessingTests
                     Assert.Equal("1", f.lblCharNum.Text)
                     f.btnPasteChar.PerformClick()
                     f.btnSave.PerformClick()
-                End Sub, Sub() onClick.Invoke(pic, New Object() {click})))
+                End Sub, Sub() onClick.Invoke(view, New Object() {click})))
             FontProcessing.CopyCharData = Nothing
             Assert.Equal(-1, FontProcessing.EditFontChar)
             Assert.True(m.btnSaveFont.Enabled)
