@@ -10,6 +10,7 @@ Public Class LabeledTextBox
 
     Protected _label As New Label
     Protected _offset As Integer = 5
+    Private _parent As Control
 
     Public Sub New()
         _label.AutoSize = True
@@ -72,12 +73,23 @@ Public Class LabeledTextBox
         End Set
     End Property
 
+    ''' <summary>
+    ''' Adds the label to the new parent. The parent's layout, which follows a form's scaling of its
+    ''' children, places the label again, since the scaling moves it on its own.
+    ''' </summary>
     Protected Overrides Sub OnParentChanged(ByVal e As System.EventArgs)
-        If Me.Parent IsNot Nothing Then
-            Me.Parent.Controls.Add(_label)
+        If _parent IsNot Nothing Then RemoveHandler _parent.Layout, AddressOf Me.Parent_Layout
+        _parent = Me.Parent
+        If _parent IsNot Nothing Then
+            _parent.Controls.Add(_label)
+            AddHandler _parent.Layout, AddressOf Me.Parent_Layout
             Me.setControlsPosition()
         End If
         MyBase.OnParentChanged(e)
+    End Sub
+
+    Private Sub Parent_Layout(ByVal sender As Object, ByVal e As LayoutEventArgs)
+        Me.setControlsPosition()
     End Sub
 
     Protected Overrides Sub OnLocationChanged(ByVal e As System.EventArgs)
