@@ -61,6 +61,10 @@ Public Class StartTests
             Assert.Equal(145, l.Right)
             t.Left = 200
             Assert.Equal(195, l.Right)
+            ' A form's scaling moves the label on its own; the parent's layout puts it back.
+            l.Left = 10
+            p.PerformLayout()
+            Assert.Equal(195, l.Right)
         End Using
     End Sub
 
