@@ -329,6 +329,7 @@ Public Class EditChar
             AddHandler CType(sender, Control).MouseLeave, AddressOf Me.Me_MouseUp
         End If
     End Sub
+
     Private Sub Me_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         'used in form for moving control
         If e.Button = Windows.Forms.MouseButtons.Left And bMoving = True Then
