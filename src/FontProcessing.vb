@@ -128,9 +128,13 @@ Public Module FontProcessing
         End If
     End Sub
 
-    ''' <summary>Writes the header and the EditFontNumChars glyphs to fontFile.</summary>
+    ''' <summary>
+    ''' Writes the header and the EditFontNumChars glyphs to fontFile. What is written becomes the
+    ''' base of History, which starts empty again.
+    ''' </summary>
     Public Sub SaveFont(ByVal fontFile As String)
-        WriteFont(fontFile, EditFontWidth, EditFontHeight, EditlstChars.GetRange(0, EditFontNumChars))
+        HistoryBase = WriteFont(fontFile, EditFontWidth, EditFontHeight, EditlstChars.GetRange(0, EditFontNumChars))
+        History.Clear()
     End Sub
 
     ''' <summary>Writes a font of count blank glyphs.</summary>
@@ -209,11 +213,8 @@ Public Module FontProcessing
         Return w Mod 8 = 0 AndAlso bytes.Length = HeaderSize + CLng(w \ 8) * BitConverter.ToUInt16(bytes, 6) * BitConverter.ToInt32(bytes, 8)
     End Function
 
-    ''' <summary>
-    ''' Writes the header and the glyphs. What is written becomes the base of History, which starts
-    ''' empty again.
-    ''' </summary>
-    Private Sub WriteFont(ByVal fontFile As String, ByVal width As Integer, ByVal height As Integer, ByVal glyphs As List(Of Byte(,)))
+    ''' <summary>Writes the header and the glyphs, and returns the bytes written.</summary>
+    Private Function WriteFont(ByVal fontFile As String, ByVal width As Integer, ByVal height As Integer, ByVal glyphs As List(Of Byte(,))) As Byte()
         Dim rowBytes As Integer = width \ 8
         Dim bytes(HeaderSize + glyphs.Count * height * rowBytes - 1) As Byte
         HeaderMagic.CopyTo(bytes, 0)
@@ -228,9 +229,8 @@ Public Module FontProcessing
             Next
         Next
         File.WriteAllBytes(fontFile, bytes)
-        History.Clear()
-        HistoryBase = bytes
-    End Sub
+        Return bytes
+    End Function
 
     ''' <summary>Packs one byte a pixel into eight pixels a byte, the leftmost in the high bit.</summary>
     Private Function ToBMP(ByVal pixels As Byte(), ByVal width As Integer, ByVal height As Integer) As Byte(,)

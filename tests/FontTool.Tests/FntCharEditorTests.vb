@@ -15,7 +15,7 @@ Public Class FntCharEditorTests
         Public Sub Down(ByVal b As MouseButtons, ByVal x As Integer, ByVal y As Integer)
             Me.OnMouseDown(New MouseEventArgs(b, 1, x, y, 0))
         End Sub
-        Public Sub Move(ByVal b As MouseButtons, ByVal x As Integer, ByVal y As Integer)
+        Public Sub Drag(ByVal b As MouseButtons, ByVal x As Integer, ByVal y As Integer)
             Me.OnMouseMove(New MouseEventArgs(b, 0, x, y, 0))
         End Sub
         Public Sub Up(ByVal b As MouseButtons, ByVal x As Integer, ByVal y As Integer)
@@ -76,7 +76,7 @@ Public Class FntCharEditorTests
         Dim ed As New MouseEditor, blank As Byte() = New Byte(7) {}
         ed.Reset(4, 2, blank, True)
         ed.Down(MouseButtons.Left, 5, 5)
-        ed.Move(MouseButtons.Left, 35, 5)
+        ed.Drag(MouseButtons.Left, 35, 5)
         ed.Up(MouseButtons.Left, 35, 5)
         ed.Down(MouseButtons.Right, 15, 5)
         ed.Up(MouseButtons.Right, 15, 5)
@@ -95,7 +95,7 @@ Public Class FntCharEditorTests
         ed.Reset(3, 3, New Byte(8) {}, True)
         ed.DrawingTool = FntCharEditor.eCharTool.Line
         ed.Down(MouseButtons.Left, 5, 5)
-        ed.Move(MouseButtons.Left, 25, 25)
+        ed.Drag(MouseButtons.Left, 25, 25)
         Assert.Equal(New Byte(8) {}, ed.CharacterData)
         ed.Up(MouseButtons.Left, 90, 90)
         Assert.Equal(New Byte() {1, 0, 0, 0, 1, 0, 0, 0, 1}, ed.CharacterData)
@@ -112,7 +112,7 @@ Public Class FntCharEditorTests
         ed.ReadOnly = True
         ed.Reset(2, 1, New Byte() {0, 1}, True)
         ed.Down(MouseButtons.Left, 5, 5)
-        ed.Move(MouseButtons.Left, 15, 5)
+        ed.Drag(MouseButtons.Left, 15, 5)
         ed.Up(MouseButtons.Left, 15, 5)
         Assert.Equal(New Byte() {0, 1}, ed.CharacterData)
         Assert.Equal(0, ed.UndoStack.Count)
