@@ -38,9 +38,15 @@ Public Class FntCharEditor
     Private _start As Point
     Private _last As Point
 
+    ''' <summary>
+    ''' The editor can hold the focus, so that EditChar opens with it, first in the tab order, and
+    ''' ENTER reaches Save Char rather than the first button.
+    ''' </summary>
     Public Sub New()
         Me.DoubleBuffered = True
         Me.ResizeRedraw = True
+        Me.SetStyle(ControlStyles.Selectable, True)
+        Me.TabStop = True
     End Sub
 
     ''' <summary>Colour of a pixel that is on.</summary>

@@ -134,6 +134,8 @@ Public Class FntCharEditorTests
                 Application.DoEvents()
                 ' Two 40 pixel cells and the single border.
                 Assert.Equal(82, f.FntCharEditor1.Width)
+                ' The editor holds the focus, so ENTER reaches the AcceptButton, Save Char.
+                Assert.Same(f.FntCharEditor1, f.ActiveControl)
                 f.FntCharEditor1.FlipHorizontal()
                 Assert.True(f.btnUndo.Enabled)
                 f.btnSave.PerformClick()
