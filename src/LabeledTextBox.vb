@@ -98,15 +98,6 @@ Public Class LabeledTextBox
     End Sub
 
     ''' <summary>
-    ''' The designer sets the size after the location, and InputFile and OutputFile place their
-    ''' button by the width.
-    ''' </summary>
-    Protected Overrides Sub OnSizeChanged(ByVal e As System.EventArgs)
-        Me.setControlsPosition()
-        MyBase.OnSizeChanged(e)
-    End Sub
-
-    ''' <summary>
     ''' Puts the label's right edge offset pixels left of the box, level with it. For example, Left
     ''' 100, a label 40 wide and offset 5 put the label at 55.
     ''' </summary>
