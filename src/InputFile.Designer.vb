@@ -2,10 +2,10 @@ Partial Class InputFile
 	Inherits LabeledTextBox
 
 	Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-		If _button IsNot Nothing Then
+		If disposing AndAlso _button IsNot Nothing Then
 			_button.Dispose()
 		End If
-		If _OpenFileDialog IsNot Nothing Then
+		If disposing AndAlso _OpenFileDialog IsNot Nothing Then
 			_OpenFileDialog.Dispose()
 		End If
 		If disposing AndAlso (components IsNot Nothing) Then

@@ -2,10 +2,10 @@ Partial Class OutputFile
     Inherits LabeledTextBox
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If _button IsNot Nothing Then
+        If disposing AndAlso _button IsNot Nothing Then
             _button.Dispose()
         End If
-        If _SaveFileDialog IsNot Nothing Then
+        If disposing AndAlso _SaveFileDialog IsNot Nothing Then
             _SaveFileDialog.Dispose()
         End If
         If disposing AndAlso (components IsNot Nothing) Then
