@@ -350,6 +350,13 @@ Public Class FadingLabelPanel
         End Select
     End Sub
 
+    ''' <summary>
+    ''' Prefers its own Size, so a tool strip that hosts the panel gives it that room.
+    ''' </summary>
+    Public Overrides Function GetPreferredSize(ByVal proposedSize As Size) As Size
+        Return Size
+    End Function
+
     ' Stores a drawing property and repaints.
     Private Sub SetAndRepaint(Of T)(ByRef field As T, ByVal value As T)
         field = value

@@ -119,9 +119,11 @@ Public Class FadingLabelPanelTests
             Dim p = DirectCast(item.Control, FadingLabelPanel)
             p.Interval = 1
             p.StepSize = 255
+            item.Size = New Size(300, 22)
             ts.Items.Add(item)
             f.Controls.Add(ts)
             f.Show()
+            Assert.Equal(300, item.Bounds.Width)
             AddHandler item.FaderStart, Sub(s, a) log.Add("Start" & If(s Is p, "", "?"))
             AddHandler item.FaderPause, Sub(s, a) log.Add("Pause" & If(s Is p, "", "?"))
             AddHandler item.FaderContinue, Sub(s, a) log.Add("Continue" & If(s Is p, "", "?"))
