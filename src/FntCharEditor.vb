@@ -104,6 +104,20 @@ Public Class FntCharEditor
         End Set
     End Property
 
+    ''' <summary>
+    ''' The scroll range, never less than the cells, so a smaller minimum (as EditChar sets for a
+    ''' glyph taller than the screen) still lets every row be reached.
+    ''' </summary>
+    Public Shadows Property AutoScrollMinSize As Size
+        Get
+            Return MyBase.AutoScrollMinSize
+        End Get
+        Set(ByVal value As Size)
+            MyBase.AutoScrollMinSize = New Size(Math.Max(value.Width, _width * _pixelWidth),
+                                                Math.Max(value.Height, _height * _pixelHeight))
+        End Set
+    End Property
+
     ''' <summary>When True the mouse does nothing, as in EditChar's cache preview.</summary>
     Public Property [ReadOnly] As Boolean
 

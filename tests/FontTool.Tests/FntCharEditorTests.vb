@@ -107,6 +107,23 @@ Public Class FntCharEditorTests
     End Sub
 
     <Fact>
+    Public Sub ScrollReachesTheLastRowOfATallGlyph()
+        Using f As New Form, ed As New MouseEditor
+            ed.AutoScroll = True
+            ed.MaximumSize = New Size(0, 100)
+            f.Controls.Add(ed)
+            f.Show()
+            ed.Reset(2, 30, New Byte(59) {}, True)
+            ed.AutoScrollMinSize = New Point(ed.Width + 1, 90)
+            ed.AutoScrollPosition = New Point(0, 10000)
+            Dim y As Integer = ed.ClientSize.Height - 20
+            ed.Down(MouseButtons.Left, 5, y)
+            ed.Up(MouseButtons.Left, 5, y)
+            Assert.Equal(CByte(1), ed.CharacterData(58))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadOnlyIgnoresTheMouse()
         Dim ed As New MouseEditor
         ed.ReadOnly = True
