@@ -113,9 +113,16 @@ Public Class FntCharEditor
             Return MyBase.AutoScrollMinSize
         End Get
         Set(ByVal value As Size)
-            MyBase.AutoScrollMinSize = New Size(Math.Max(value.Width, _width * _pixelWidth),
-                                                Math.Max(value.Height, _height * _pixelHeight))
+            MyBase.AutoScrollMinSize = New Size(Math.Max(value.Width, Me.CellsSize.Width),
+                                                Math.Max(value.Height, Me.CellsSize.Height))
         End Set
+    End Property
+
+    ''' <summary>The size of all cells on screen.</summary>
+    Private ReadOnly Property CellsSize As Size
+        Get
+            Return New Size(_width * _pixelWidth, _height * _pixelHeight)
+        End Get
     End Property
 
     ''' <summary>When True the mouse does nothing, as in EditChar's cache preview.</summary>
@@ -159,7 +166,7 @@ Public Class FntCharEditor
         _dragging = False
         Me.UndoStack.Clear()
         Me.RedoStack.Clear()
-        Dim cells As New Size(nWidth * _pixelWidth, nHeight * _pixelHeight)
+        Dim cells As Size = Me.CellsSize
         Me.AutoScrollMinSize = cells
         If bResize Then Me.Size = Me.SizeFromClientSize(cells)
         Me.Invalidate()
@@ -316,7 +323,7 @@ Public Class FntCharEditor
         MyBase.OnMouseDown(e)
         If Me.ReadOnly Or _dragging Then Exit Sub
         If e.Button <> MouseButtons.Left And e.Button <> MouseButtons.Right Then Exit Sub
-        Dim cells As New Rectangle(Me.AutoScrollPosition, New Size(_width * _pixelWidth, _height * _pixelHeight))
+        Dim cells As New Rectangle(Me.AutoScrollPosition, Me.CellsSize)
         If Not cells.Contains(e.Location) Then Exit Sub
         _dragging = True
         _before = CType(_data.Clone(), Byte())
