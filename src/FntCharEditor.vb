@@ -212,18 +212,19 @@ Public Class FntCharEditor
 
     ''' <summary>Goes back to the glyph before the last change, which Redo can bring back.</summary>
     Public Sub Undo()
-        If Me.UndoStack.Count = 0 Then Exit Sub
-        Me.RedoStack.Push(_data)
-        _data = Me.UndoStack.Pop()
-        Me.Invalidate()
-        RaiseEvent UndoReDoStacksChanged(Me, EventArgs.Empty)
+        Me.Restore(Me.UndoStack, Me.RedoStack)
     End Sub
 
     ''' <summary>Brings back the glyph that the last Undo replaced.</summary>
     Public Sub Redo()
-        If Me.RedoStack.Count = 0 Then Exit Sub
-        Me.UndoStack.Push(_data)
-        _data = Me.RedoStack.Pop()
+        Me.Restore(Me.RedoStack, Me.UndoStack)
+    End Sub
+
+    ''' <summary>Shows the glyph on top of source, if any, and keeps the one shown on target.</summary>
+    Private Sub Restore(ByVal source As Stack(Of Byte()), ByVal target As Stack(Of Byte()))
+        If source.Count = 0 Then Exit Sub
+        target.Push(_data)
+        _data = source.Pop()
         Me.Invalidate()
         RaiseEvent UndoReDoStacksChanged(Me, EventArgs.Empty)
     End Sub
