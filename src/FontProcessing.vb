@@ -193,11 +193,7 @@ Public Module FontProcessing
         Dim rowBytes As Integer = w \ 8
         For i As Integer = 0 To count - 1
             Dim BMP(h - 1, rowBytes - 1) As Byte
-            For y As Integer = 0 To h - 1
-                For b As Integer = 0 To rowBytes - 1
-                    BMP(y, b) = bytes(offset + (i * h + y) * rowBytes + b)
-                Next
-            Next
+            Buffer.BlockCopy(bytes, offset + i * h * rowBytes, BMP, 0, h * rowBytes)
             EditlstChars.Add(BMP)
             EditFontData.Add(ToPixels(BMP, w, h))
         Next
@@ -222,11 +218,7 @@ Public Module FontProcessing
         BitConverter.GetBytes(CUShort(height)).CopyTo(bytes, 6)
         BitConverter.GetBytes(glyphs.Count).CopyTo(bytes, 8)
         For i As Integer = 0 To glyphs.Count - 1
-            For y As Integer = 0 To height - 1
-                For b As Integer = 0 To rowBytes - 1
-                    bytes(HeaderSize + (i * height + y) * rowBytes + b) = glyphs(i)(y, b)
-                Next
-            Next
+            Buffer.BlockCopy(glyphs(i), 0, bytes, HeaderSize + i * height * rowBytes, height * rowBytes)
         Next
         File.WriteAllBytes(fontFile, bytes)
         Return bytes
