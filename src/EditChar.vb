@@ -260,10 +260,12 @@ Public Class EditChar
             Me.btnFullScreen.Visible = True
         End If
 
+        Dim oldImage As Image = Me.BackgroundImage
         Me.BackgroundImage = InterfaceRoutines.CreateBGImageForControl(Me,
             System.Drawing.Color.FromArgb(240, 10, 10, 50),
             System.Drawing.Color.FromArgb(240, 80, 80, 180),
             System.Drawing.Drawing2D.LinearGradientMode.Vertical)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Me.BackgroundImageLayout = ImageLayout.Stretch
         ' The region is reapplied because the size may have changed since it was last drawn.
         InterfaceRoutines.DrawForm(Me, 30)
@@ -402,9 +404,9 @@ Public Class EditChar
         h = FntCharEditor1.CharacterHeight
 
         ' The paste takes the current glyph's length and width and height, not the copied glyph's.
-        ' The cache must be at least this long, and any extra bytes are ignored.
+        ' A shorter cache leaves the remaining pixels off, and any extra bytes are ignored.
         newchar = New Byte(FntCharEditor1.CharacterData.Length - 1) {}
-        Array.Copy(FontProcessing.CopyCharData, newchar, newchar.Length)
+        Array.Copy(FontProcessing.CopyCharData, newchar, Math.Min(newchar.Length, FontProcessing.CopyCharData.Length))
 
         Me.FntCharEditor1.Reset(w, h, newchar, True)
 

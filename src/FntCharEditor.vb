@@ -153,16 +153,17 @@ Public Class FntCharEditor
     End Property
 
     ''' <summary>
-    ''' Starts a new glyph: shows a copy of data and empties both stacks. With bResize the control
-    ''' takes the size of its cells plus its border, still capped by MaximumSize, and scrolls over
-    ''' the rest. For example, an 8 x 16 glyph with 40 pixel cells and a single border asks for
-    ''' 322 x 642.
+    ''' Starts a new glyph: shows a copy of data, with the pixels it is too short for off, and
+    ''' empties both stacks. With bResize the control takes the size of its cells plus its border,
+    ''' still capped by MaximumSize, and scrolls over the rest. For example, an 8 x 16 glyph with 40
+    ''' pixel cells and a single border asks for 322 x 642.
     ''' </summary>
     Public Sub Reset(ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal data As Byte(),
                      ByVal bResize As Boolean)
         _width = nWidth
         _height = nHeight
-        _data = CType(data.Clone(), Byte())
+        _data = New Byte(Math.Max(data.Length, nWidth * nHeight) - 1) {}
+        data.CopyTo(_data, 0)
         _dragging = False
         Me.UndoStack.Clear()
         Me.RedoStack.Clear()

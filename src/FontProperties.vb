@@ -18,7 +18,9 @@ Public Class FontProperties
     Friend Sub Form_Activated(ByVal Sender As Object, ByVal e As System.EventArgs)
         If Me.WindowState = FormWindowState.Minimized Then Exit Sub
 
+        Dim oldImage As Image = Me.BackgroundImage
         Me.BackgroundImage = InterfaceRoutines.CreateBGImageForControl(Me, Color.FromArgb(240, 10, 10, 50), Color.FromArgb(240, 80, 80, 180), Drawing2D.LinearGradientMode.Vertical, 0, 1)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Me.BackgroundImageLayout = ImageLayout.Stretch
         InterfaceRoutines.DrawForm(Me, 30)
         btnContinue.BringToFront()
@@ -39,9 +41,9 @@ Public Class FontProperties
     ''' with that box as sender.
     ''' </summary>
     Public Sub ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If txtHeight.Text = "" Or Not IsNumeric(txtHeight.Text) Then txtHeight.Text = 0
-        If txtWidth.Text = "" Or Not IsNumeric(txtWidth.Text) Then txtWidth.Text = 0
-        If txtCount.Text = "" Or Not IsNumeric(txtCount.Text) Then txtCount.Text = 0
+        If txtHeight.Text = "" Or Not IsNumeric(txtHeight.Text) OrElse Math.Abs(CDbl(txtHeight.Text)) > Integer.MaxValue Then txtHeight.Text = 0
+        If txtWidth.Text = "" Or Not IsNumeric(txtWidth.Text) OrElse Math.Abs(CDbl(txtWidth.Text)) > Integer.MaxValue Then txtWidth.Text = 0
+        If txtCount.Text = "" Or Not IsNumeric(txtCount.Text) OrElse Math.Abs(CDbl(txtCount.Text)) > Integer.MaxValue Then txtCount.Text = 0
 
         txtHeight.Text = Math.Abs(CInt(txtHeight.Text))
         txtWidth.Text = Math.Abs(CInt(txtWidth.Text))
@@ -175,7 +177,7 @@ SizeControls:
     ''' Result is in bits, as bytes per row times 8. For example, 4096 / (16 * 256) * 8 = 8.
     ''' </summary>
     Public Function CalcWidth(ByVal h As Integer, ByVal c As Integer, ByVal s As Long) As Integer
-        Return s / (h * c) * 8
+        Return s / (CLng(h) * c) * 8
     End Function
 
     ''' <summary>

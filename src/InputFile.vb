@@ -164,7 +164,7 @@ Public Class InputFile
 	''' <summary>Gets or sets the current file name filter string, which determines the choices that appear in the a File Dialog box.</summary>
 	''' <value>The file filtering options available in the dialog box.</value>
 	<Category("File Dialog")>
-	<DefaultValue("All Files (*.*)|*.*")>
+	<DefaultValue("Text Files (*.TXT;*.NFO;*.ME)|*.TXT;*.NFO;*.ME|All Files (*.*)|*.*")>
 	Public Property [Filter]() As String
 		Get
 			Return _OpenFileDialog.Filter
@@ -387,6 +387,7 @@ Public Class InputFile
 	Protected Overrides Sub OnParentChanged(ByVal e As System.EventArgs)
 		If Me.Parent IsNot Nothing Then
 			Me.Parent.Controls.Add(_button) 'add button
+			RemoveHandler _button.Click, AddressOf Me.OnButtonClick
 			AddHandler _button.Click, AddressOf Me.OnButtonClick
 			Me.setControlsPosition()
 		End If
@@ -431,9 +432,9 @@ Public Class InputFile
 		RaiseEvent LabeledButtonClick(sender, e)
 
 		Dim newFile As String
-		' When the box holds a path whose folder exists, the dialog opens in that folder with the
-		' name preselected. Otherwise it keeps whatever folder and name it had last time.
-		If Me.Text <> "" AndAlso Directory.Exists(Path.GetDirectoryName(Me.Text)) Then
+		' When the box holds a valid path whose folder exists, the dialog opens in that folder with
+		' the name preselected. Otherwise it keeps whatever folder and name it had last time.
+		If Me.Text <> "" AndAlso Me.Text.IndexOfAny(Path.GetInvalidPathChars()) < 0 AndAlso Directory.Exists(Path.GetDirectoryName(Me.Text)) Then
 			_OpenFileDialog.InitialDirectory = Path.GetDirectoryName(Me.Text)
 			_OpenFileDialog.FileName = Path.GetFileName(Me.Text)
 		End If

@@ -184,7 +184,9 @@ Public Class MainForm
         If Me.WindowState = FormWindowState.Minimized Then Exit Sub
         ' The full-screen button is hidden while maximized.
         If Me.WindowState = FormWindowState.Maximized Then btnFullScreen.Visible = False Else btnFullScreen.Visible = True
+        Dim oldImage As Image = Me.BackgroundImage
         Me.BackgroundImage = InterfaceRoutines.CreateBGImageForControl(Me, Color.FromArgb(240, 10, 10, 50), Color.FromArgb(240, 80, 80, 180), LinearGradientMode.Vertical, 0, 1)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
         Me.BackgroundImageLayout = ImageLayout.Stretch
         DrawForm(Me, 30)
@@ -332,10 +334,11 @@ Public Class MainForm
                         IO.File.Copy(txtFontPreview.Text, sFileName)
                         ' Changing the text raises txtFontPreview_TextChanged, which reloads the
                         ' preview from the copy while the file panel is visible. If the copy
-                        ' throws, the error is swallowed and the text keeps the old name, so the
-                        ' save below writes to the old file.
+                        ' throws, the error is shown and nothing is saved.
                         txtFontPreview.Text = sFileName
                     Catch ex As Exception
+                        oMsgMgr.SendMessage(pMsg, ex.Message, True, True)
+                        Exit Sub
                     End Try
                 End If
                 If FontProcessing.EditFontData.Count > 0 Then
@@ -577,9 +580,10 @@ Public Class MainForm
 
                     'Clean up the preview field
                     Try
-                        ' When no picture box exists, Dispose throws and the exception is ignored.
+                        ' When no picture box exists, its first use throws and the exception is ignored.
                         ' Either way the field ends as Nothing.
                         pPreview.Controls.Remove(PreviewPictureBox)
+                        If PreviewPictureBox.Image IsNot Nothing Then PreviewPictureBox.Image.Dispose()
                         PreviewPictureBox.Dispose()
                         PreviewPictureBox = Nothing
                     Catch ex As Exception
@@ -635,6 +639,7 @@ Public Class MainForm
 
                     Try
                         pPreview.Controls.Remove(PreviewPictureBox)
+                        If PreviewPictureBox.Image IsNot Nothing Then PreviewPictureBox.Image.Dispose()
                         PreviewPictureBox.Dispose()
                         PreviewPictureBox = Nothing
                     Catch ex As Exception
@@ -689,7 +694,9 @@ Public Class MainForm
                     ' all of it.
                     PreviewPictureBox.SizeMode = PictureBoxSizeMode.AutoSize
                 End If
+                Dim oldImage As Image = PreviewPictureBox.Image
                 PreviewPictureBox.Image = tMap
+                If oldImage IsNot Nothing Then oldImage.Dispose()
 
             Catch ex As Exception
             End Try

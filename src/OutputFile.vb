@@ -368,6 +368,7 @@ Public Class OutputFile
     Protected Overrides Sub OnParentChanged(ByVal e As System.EventArgs)
         If Me.Parent IsNot Nothing Then
             Me.Parent.Controls.Add(_button) 'add button
+            RemoveHandler _button.Click, AddressOf Me.OnButtonClick
             AddHandler _button.Click, AddressOf Me.OnButtonClick
             Me.setControlsPosition()
         End If
@@ -413,9 +414,9 @@ Public Class OutputFile
         RaiseEvent LabeledButtonClick(sender, e)
 
         Dim newFile As String
-        ' When the box holds a path whose folder exists, the dialog opens in that folder with the
-        ' name preselected. Otherwise it keeps whatever folder and name it had last time.
-        If Me.Text <> "" AndAlso Directory.Exists(Path.GetDirectoryName(Me.Text)) Then
+        ' When the box holds a valid path whose folder exists, the dialog opens in that folder with
+        ' the name preselected. Otherwise it keeps whatever folder and name it had last time.
+        If Me.Text <> "" AndAlso Me.Text.IndexOfAny(Path.GetInvalidPathChars()) < 0 AndAlso Directory.Exists(Path.GetDirectoryName(Me.Text)) Then
             _SaveFileDialog.InitialDirectory = Path.GetDirectoryName(Me.Text)
             _SaveFileDialog.FileName = Path.GetFileName(Me.Text)
         End If

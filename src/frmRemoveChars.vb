@@ -17,6 +17,9 @@ Public Class frmRemoveChars
         AddHandler rRange.Click, AddressOf RadioSelected
         AddHandler rStart.Click, AddressOf RadioSelected
         AddHandler rEnd.Click, AddressOf RadioSelected
+        AddHandler rRange.Click, AddressOf ValueChanged
+        AddHandler rStart.Click, AddressOf ValueChanged
+        AddHandler rEnd.Click, AddressOf ValueChanged
 
         AddHandler txtFirst.GotFocus, AddressOf ValueChanged
         AddHandler txtLast.GotFocus, AddressOf ValueChanged
@@ -121,7 +124,9 @@ Public Class frmRemoveChars
         'Calculate and cache the frame
         If Me.WindowState = FormWindowState.Minimized Then Return
         ' The background is rebuilt on every activation, and this is skipped while minimized.
+        Dim oldImage As Image = Me.BackgroundImage
         Me.BackgroundImage = InterfaceRoutines.CreateBGImageForControl(Me, Color.FromArgb(240, 10, 10, 50), Color.FromArgb(240, 80, 80, 180), Drawing2D.LinearGradientMode.Vertical, 0, 1)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Me.BackgroundImageLayout = ImageLayout.Stretch
 
         'Render the caption bar and shadows around the form's border
@@ -147,20 +152,20 @@ Public Class frmRemoveChars
     End Sub
 
     ''' <summary>
-    ''' Runs on every text change and on focus, so Continue is re-evaluated when a field is entered
-    ''' after switching mode. A radio click alone does not update Continue.
+    ''' Runs on every text change, on focus and on a radio click, so Continue is re-evaluated for
+    ''' the mode that is switched to.
     ''' </summary>
     Public Sub ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If txtTo.Text = "" Or Not IsNumeric(txtTo.Text) Then
+        If txtTo.Text = "" Or Not IsNumeric(txtTo.Text) OrElse Math.Abs(CDbl(txtTo.Text)) > Integer.MaxValue Then
             txtTo.Text = 0
         End If
-        If txtFrom.Text = "" Or Not IsNumeric(txtFrom.Text) Then
+        If txtFrom.Text = "" Or Not IsNumeric(txtFrom.Text) OrElse Math.Abs(CDbl(txtFrom.Text)) > Integer.MaxValue Then
             txtFrom.Text = 0
         End If
-        If txtFirst.Text = "" Or Not IsNumeric(txtFirst.Text) Then
+        If txtFirst.Text = "" Or Not IsNumeric(txtFirst.Text) OrElse Math.Abs(CDbl(txtFirst.Text)) > Integer.MaxValue Then
             txtFirst.Text = 0
         End If
-        If txtLast.Text = "" Or Not IsNumeric(txtLast.Text) Then
+        If txtLast.Text = "" Or Not IsNumeric(txtLast.Text) OrElse Math.Abs(CDbl(txtLast.Text)) > Integer.MaxValue Then
             txtLast.Text = 0
         End If
         ' IsNumeric admits decimals and signs, so CInt rounds and Abs drops the sign. For example,

@@ -145,6 +145,8 @@ Public Class FntCharEditorTests
         FontProcessing.EditlstChars.Clear()
         FontProcessing.EditlstChars.Add(New Byte(1, 1) {})
         FontProcessing.EditFontChar = 0
+        ' A copy from a smaller font is shown and pasted with the pixels it lacks off.
+        FontProcessing.CopyCharData = New Byte() {0, 0, 1}
         Try
             Using f As New EditChar
                 f.Show()
@@ -153,13 +155,19 @@ Public Class FntCharEditorTests
                 Assert.Equal(82, f.FntCharEditor1.Width)
                 ' The editor holds the focus, so ENTER reaches the AcceptButton, Save Char.
                 Assert.Same(f.FntCharEditor1, f.ActiveControl)
+                Using bmp As New Bitmap(f.FntCharPreview.Width, f.FntCharPreview.Height)
+                    f.FntCharPreview.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
+                End Using
+                f.btnPasteChar.PerformClick()
+                Assert.Equal(New Byte() {0, 0, 1, 0}, f.FntCharEditor1.CharacterData)
                 f.FntCharEditor1.FlipHorizontal()
                 Assert.True(f.btnUndo.Enabled)
                 f.btnSave.PerformClick()
                 Assert.Equal(DialogResult.OK, f.DialogResult)
-                Assert.Equal(New Byte() {0, 1, 0, 0}, f.FntCharEditor1.CharacterData)
+                Assert.Equal(New Byte() {0, 0, 0, 1}, f.FntCharEditor1.CharacterData)
             End Using
         Finally
+            FontProcessing.CopyCharData = Nothing
             FontProcessing.EditFontWidth = 0
             FontProcessing.EditFontHeight = 0
             FontProcessing.EditFontNumChars = 0

@@ -179,6 +179,7 @@ Public Class FontProcessingTests
             Assert.Equal(8, f.CalcWidth(16, 256, 4096))
             Assert.Equal(256, f.CalcCount(8, 16, 4096))
             Assert.Equal(-1, f.CalcCount(12, 16, 4096))
+            Assert.Equal(0, f.CalcWidth(50000, 50000, 4096))
 
             f.lblSize.Text = "4096"
             f.txtWidth.Text = "8"
@@ -189,6 +190,9 @@ Public Class FontProcessingTests
             f.txtHeight.Text = "15"
             Assert.Equal("273", f.txtCount.Text)
             Assert.False(f.btnContinue.Enabled)
+            ' A value past the Integer range counts as cleared, so it is derived again.
+            f.txtHeight.Text = "99999999999"
+            Assert.Equal("15", f.txtHeight.Text)
         End Using
     End Sub
 
@@ -203,12 +207,17 @@ Public Class FontProcessingTests
             Assert.False(f.btnContinue.Enabled)
             f.txtTo.Text = "2"
             Assert.False(f.btnContinue.Enabled)
+            f.txtTo.Text = "9"
 
-            f.rEnd.Checked = True
+            ' Switching mode checks that mode's values, here an empty Last.
+            f.rEnd.PerformClick()
+            Assert.False(f.btnContinue.Enabled)
             f.txtLast.Text = "9"
             Assert.True(f.btnContinue.Enabled)
             f.txtLast.Text = "-3.7"
             Assert.Equal("4", f.txtLast.Text)
+            f.txtLast.Text = "1e10"
+            Assert.Equal("0", f.txtLast.Text)
             f.txtLast.Text = "10"
             Assert.False(f.btnContinue.Enabled)
         End Using
