@@ -370,7 +370,7 @@ Public Class EditChar
             End If
         End If
     End Sub
-    Private Sub meKeydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
+    Private Sub Me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
     Handles MyBase.KeyPress
         'used in Form for moving control
         If e.KeyChar = Chr(Keys.Escape) And bMoving = True Then

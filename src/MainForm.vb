@@ -117,12 +117,12 @@ Public Class MainForm
 
     Private Sub selEncodingChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         If selEncoding.SelectedIndex <> -1 Then
-            Dim i As System.Text.EncodingInfo
-            i = selEncoding.Items(selEncoding.SelectedIndex)
+            Dim info As System.Text.EncodingInfo
+            info = selEncoding.Items(selEncoding.SelectedIndex)
             ' Saved at once so the choice survives a restart. Form_Activated reapplies it.
-            My.Settings.CodePage = i.CodePage
+            My.Settings.CodePage = info.CodePage
             My.Settings.Save()
-            FontProcessing.EditEncoding = i.GetEncoding
+            FontProcessing.EditEncoding = info.GetEncoding
         End If
     End Sub
     Private Sub PropertyChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -232,13 +232,13 @@ Public Class MainForm
     Private Sub AddChars_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim iNumChars As Integer = 64
 
-        Dim script As String = InputBox("Number of Characters to Add:", "Add Characters to Font", iNumChars)
+        Dim sNumChars As String = InputBox("Number of Characters to Add:", "Add Characters to Font", iNumChars)
 
-        If IsNumeric(script) Then
+        If IsNumeric(sNumChars) Then
             ' Math.Abs turns a negative entry into a positive count. Zero adds nothing, but the
             ' font is still saved and reloaded. Cancel returns an empty string, which fails
             ' IsNumeric, so nothing happens.
-            iNumChars = Math.Abs(CInt(script))
+            iNumChars = Math.Abs(CInt(sNumChars))
             For x As Integer = 1 To iNumChars
                 ' One bit per pixel, eight pixels to a byte. A 16 x 16 font gives a 16 x 2 array,
                 ' which is 32 bytes per glyph.
@@ -785,7 +785,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub meKeydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub Me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Escape ends a drag in the same way as releasing the button.
         If e.KeyChar = Chr(27) And bMoving Then
             bMoving = False

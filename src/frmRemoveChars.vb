@@ -116,7 +116,7 @@ Public Class frmRemoveChars
         End Select
     End Sub
 
-    Private Sub FontProperties_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmRemoveChars_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
     End Sub
 
