@@ -118,8 +118,8 @@ Public Class EditChar
         Dim nHeight As Integer = 0
         ' nHeight stays 0 if no screen's device name matches the form's screen.
         For X As Integer = 0 To Screen.AllScreens.Length - 1
-            If Screen.AllScreens(X).DeviceName.ToString =
-                Screen.FromControl(Me).DeviceName.ToString Then
+            If Screen.AllScreens(X).DeviceName =
+                Screen.FromControl(Me).DeviceName Then
                 nHeight = Screen.AllScreens(X).Bounds.Height
                 Exit For
             End If
@@ -128,7 +128,7 @@ Public Class EditChar
         With Me.FntCharEditor1
             ' A width of 0 in MaximumSize leaves the width unlimited. For example, a 1080 pixel
             ' tall screen caps the editor at 830.
-            .MaximumSize = New Point(0, nHeight - 250) 'control height
+            .MaximumSize = New Size(0, nHeight - 250) 'control height
             ' Both conditions are always evaluated. If either fails, the editor keeps its designer
             ' state and lblCharNum keeps "-1".
             If FontProcessing.EditFontData.Count > 0 _
@@ -181,7 +181,7 @@ Public Class EditChar
             'Screen minus 100 pixels for margin - form height
             nHeight = (Screen.PrimaryScreen.WorkingArea.Height - 200)
             'now set mininmum scrollbar size for FntCharEditor
-            FntCharEditor1.AutoScrollMinSize = New Point(
+            FntCharEditor1.AutoScrollMinSize = New Size(
                 FntCharEditor1.Width + 1,
                 nHeight - 10) 'offset for label or button to side of charEditor
         End If

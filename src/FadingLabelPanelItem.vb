@@ -28,8 +28,7 @@ Public Class FadingLabelPanelItem
             .TextAlign = ContentAlignment.MiddleLeft
             .Font = New Font("Arial Narrow", 12, FontStyle.Regular, GraphicsUnit.Pixel)
             .Location = New Point(0, 0)
-            ' The Point is converted to a Size of 185 by 24 pixels.
-            .Size = CType(New Point(185, 24), Size)
+            .Size = New Size(185, 24)
             ' These handlers are wired here with AddHandler and none use Handles, so each
             ' panel event is forwarded once.
             AddHandler .FaderContinued, AddressOf me_FaderContinued

@@ -420,7 +420,7 @@ Public Class InputFile
 			' The button's width is the measured text width plus 15 pixels of padding. For
 			' example, a text 9 px wide gives a button 24 px wide. TextRenderer measures without a
 			' handle, which CreateGraphics would create here before the parent has one.
-			_button.Width = TextRenderer.MeasureText(_buttonText, _button.Font).Width + CInt(15)
+			_button.Width = TextRenderer.MeasureText(_buttonText, _button.Font).Width + 15
 			_button.Visible = True
 		End If
 

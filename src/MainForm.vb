@@ -282,9 +282,9 @@ Public Class MainForm
                 ' Removes To - From entries starting at index From - 1, counting From from 1. For
                 ' example, From 10 and To 20 removes 10 entries, indices 9 to 18 (characters 10 to
                 ' 19).
-                Dim delta As Double = CDbl(f.txtTo.Text) - CDbl(f.txtFrom.Text)
-                FontProcessing.EditlstChars.RemoveRange(CDbl(f.txtFrom.Text) - 1, delta)
-                FontProcessing.EditFontData.RemoveRange(CDbl(f.txtFrom.Text) - 1, delta)
+                Dim delta As Integer = CInt(f.txtTo.Text) - CInt(f.txtFrom.Text)
+                FontProcessing.EditlstChars.RemoveRange(CInt(f.txtFrom.Text) - 1, delta)
+                FontProcessing.EditFontData.RemoveRange(CInt(f.txtFrom.Text) - 1, delta)
                 FontProcessing.EditFontNumChars -= delta
                 ControlByName("labelCharCount", pFontProperties, 3).Text = EditFontNumChars
                 txtCharCount.Value = New Decimal(EditFontNumChars)
@@ -293,16 +293,16 @@ Public Class MainForm
                 ' Removes the first N entries from both lists, with N taken from txtFirst.
                 FontProcessing.EditlstChars.RemoveRange(0, CInt(f.txtFirst.Text))
                 FontProcessing.EditFontData.RemoveRange(0, CInt(f.txtFirst.Text))
-                FontProcessing.EditFontNumChars -= CDbl(f.txtFirst.Text)
+                FontProcessing.EditFontNumChars -= CInt(f.txtFirst.Text)
                 ControlByName("labelCharCount", pFontProperties, 3).Text = EditFontNumChars
                 txtCharCount.Value = New Decimal(EditFontNumChars)
                 iNumRemoved = CInt(f.txtFirst.Text)
             ElseIf f.rEnd.Checked Then
                 ' Removes the last N entries. With 256 entries and N = 32, indices 224 to 255 are
                 ' removed. The start is taken from each list's own Count.
-                FontProcessing.EditlstChars.RemoveRange(CDbl(EditlstChars.Count - f.txtLast.Text), CInt(f.txtLast.Text))
-                FontProcessing.EditFontData.RemoveRange(CDbl(EditFontData.Count - f.txtLast.Text), CInt(f.txtLast.Text))
-                FontProcessing.EditFontNumChars -= CDbl(f.txtLast.Text)
+                FontProcessing.EditlstChars.RemoveRange(EditlstChars.Count - CInt(f.txtLast.Text), CInt(f.txtLast.Text))
+                FontProcessing.EditFontData.RemoveRange(EditFontData.Count - CInt(f.txtLast.Text), CInt(f.txtLast.Text))
+                FontProcessing.EditFontNumChars -= CInt(f.txtLast.Text)
                 ControlByName("labelCharCount", pFontProperties, 3).Text = EditFontNumChars
                 txtCharCount.Value = New Decimal(EditFontNumChars)
                 iNumRemoved = CInt(f.txtLast.Text)
@@ -735,11 +735,11 @@ Public Class MainForm
         ' A value that is not hex or not six characters long is replaced by AAAAAA, so the parsing
         ' below always sees six characters.
         If Not FontTool.Bin.BinFunctions.isHex(txtForeColor.Text) Or txtForeColor.Text.Length <> 6 Then txtForeColor.Text = "AAAAAA"
-        ColorDialog1.Color = Color.FromArgb(255, CInt("&h" & txtForeColor.Text.ToString.Substring(0, 2)), CInt("&h" & txtForeColor.Text.Substring(2, 2)), CInt("&h" & txtForeColor.Text.Substring(4, 2)))
+        ColorDialog1.Color = Color.FromArgb(255, CInt("&h" & txtForeColor.Text.Substring(0, 2)), CInt("&h" & txtForeColor.Text.Substring(2, 2)), CInt("&h" & txtForeColor.Text.Substring(4, 2)))
         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Each channel becomes two upper-case hex digits, so (255, 128, 5) gives "FF8005".
             ' Setting the text also raises PropertyChanged.
-            txtForeColor.Text = Hex(ColorDialog1.Color.R).ToString.ToUpper.PadLeft(2, "0") & Hex(ColorDialog1.Color.G).ToString.ToUpper.PadLeft(2, "0") & Hex(ColorDialog1.Color.B).ToString.ToUpper.PadLeft(2, "0")
+            txtForeColor.Text = Hex(ColorDialog1.Color.R).ToUpper.PadLeft(2, "0") & Hex(ColorDialog1.Color.G).ToUpper.PadLeft(2, "0") & Hex(ColorDialog1.Color.B).ToUpper.PadLeft(2, "0")
         End If
         My.Settings.Save()
     End Sub
@@ -747,9 +747,9 @@ Public Class MainForm
     Private Sub btnSelectBackColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectBackColor.Click
         ' Same as the fore colour, with 000000 as the fallback.
         If Not FontTool.Bin.BinFunctions.isHex(txtBackColor.Text) Or txtBackColor.Text.Length <> 6 Then txtBackColor.Text = "000000"
-        ColorDialog1.Color = Color.FromArgb(255, CInt("&h" & txtBackColor.Text.ToString.Substring(0, 2)), CInt("&h" & txtBackColor.Text.Substring(2, 2)), CInt("&h" & txtBackColor.Text.Substring(4, 2)))
+        ColorDialog1.Color = Color.FromArgb(255, CInt("&h" & txtBackColor.Text.Substring(0, 2)), CInt("&h" & txtBackColor.Text.Substring(2, 2)), CInt("&h" & txtBackColor.Text.Substring(4, 2)))
         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtBackColor.Text = Hex(ColorDialog1.Color.R).ToString.ToUpper.PadLeft(2, "0") & Hex(ColorDialog1.Color.G).ToString.ToUpper.PadLeft(2, "0") & Hex(ColorDialog1.Color.B).ToString.ToUpper.PadLeft(2, "0")
+            txtBackColor.Text = Hex(ColorDialog1.Color.R).ToUpper.PadLeft(2, "0") & Hex(ColorDialog1.Color.G).ToUpper.PadLeft(2, "0") & Hex(ColorDialog1.Color.B).ToUpper.PadLeft(2, "0")
         End If
         My.Settings.Save()
     End Sub
