@@ -381,7 +381,6 @@ Public Class EditChar
         End If
     End Sub
     Private Sub btnCopyChar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopyChar.Click
-        FontProcessing.CopyCharData = New Byte() {}
         ' A fresh array receives a copy of the bytes, so later edits in the editor do not change
         ' the cached glyph.
         FontProcessing.CopyCharData = New Byte(FntCharEditor1.CharacterData.Length - 1) {}

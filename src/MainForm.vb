@@ -787,7 +787,7 @@ Public Class MainForm
 
     Private Sub Me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Escape ends a drag in the same way as releasing the button.
-        If e.KeyChar = Chr(27) And bMoving Then
+        If e.KeyChar = Chr(Keys.Escape) And bMoving Then
             bMoving = False
             Me.Cursor = Cursors.Default
         End If
